@@ -1,0 +1,3 @@
+Partial Class PageFlow
+
+End Class
