@@ -3,7 +3,7 @@ Module Monitor
     ''' Picks the nearest screen ending at or left of aMiddlePos. With one screen or no match, xN
     ''' stays aLeftPos, which callers read as no move.
     ''' </summary>
-    Public Function goLeft(ByVal aMiddlePos As Integer, ByVal aLeftPos As Integer) As EasyMon.ScreenPos
+    Public Function goLeft(ByVal aMiddlePos As Integer, ByVal aLeftPos As Integer) As ScreenPos
         Dim res As New ScreenPos
         res.xN = aLeftPos
         res.xM = 0
@@ -38,7 +38,7 @@ Module Monitor
         End If
         Return res
     End Function
-    Public Function goRight(ByVal aMiddlePos As Integer, ByVal aLeftPos As Integer) As EasyMon.ScreenPos
+    Public Function goRight(ByVal aMiddlePos As Integer, ByVal aLeftPos As Integer) As ScreenPos
         Dim res As New ScreenPos
         res.xN = aLeftPos
         res.xM = 0
