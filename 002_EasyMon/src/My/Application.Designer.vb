@@ -15,6 +15,9 @@ Namespace My
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.EasyMon.EasyMon
+            ' The form lives in the tray. Under Mono, hideMe's change of ShowInTaskbar during the first
+            ' Load recreates the window while it is still being shown, and that never returns.
+            Me.MainForm.ShowInTaskbar = False
         End Sub
     End Class
 End Namespace
