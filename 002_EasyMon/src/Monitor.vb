@@ -19,7 +19,7 @@ Module Monitor
         For i = 0 To System.Windows.Forms.Screen.AllScreens.Length - 1
             Dim curScreen As System.Windows.Forms.Screen
             curScreen = System.Windows.Forms.Screen.AllScreens(i)
-            If curScreen.Bounds.Right <= aMiddlePos And curScreen.Bounds.Right >= left Then
+            If curScreen.Bounds.Right <= aMiddlePos And curScreen.Bounds.Right >= right Then
                 left = curScreen.Bounds.Left
                 right = curScreen.Bounds.Right
                 res.screen = curScreen
