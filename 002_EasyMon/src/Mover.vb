@@ -186,7 +186,7 @@ Module Mover
         ' constructor throw.
         Dim sb As New StringBuilder(intLength, 512)
 
-        aLeft = GetWindowText(hWnd, sb, intLength)
+        aLeft = GetWindowText(hWnd, sb, intLength + 1)
 
         Return sb.ToString()
     End Function
@@ -365,7 +365,7 @@ Module Mover
                     End If
 
                     SetWindowPos(res.hWnd, 0, sp.xN, AppMem.rcNormalPosition.Top, 0, 0, SWP_NOSIZE)
-                    Return res.withMessage("Left from L:" & normLeft & " to L:" & sp.xM)
+                    Return res.withMessage("Left from L:" & normLeft & " to L:" & sp.xN)
                 Else
                     Return res.withMessage("Not moved: " & AppMem.ToString())
                 End If
