@@ -40,7 +40,7 @@ Public Class hook
     ' Kept in a field so the delegate lives as long as the native hook that calls it.
     Private proc As LowLevelKeyboardProc
     Private hHook As IntPtr = IntPtr.Zero
-    Private owner As SynchronizationContext
+    Private owner As Control
     Private loopThread As Thread
     Private ctrlDown, shiftDown, altDown, winDown As Boolean
 
@@ -59,18 +59,26 @@ Public Class hook
         End If
         Dim installed As New ManualResetEvent(False)
         loopThread = New Thread(Sub()
-                                    SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
                                     install()
                                     installed.Set()
-                                    Application.Run()
+                                    ' The thread's message loop, until shut() takes the hook away.
+                                    Do While hHook <> IntPtr.Zero
+                                        Application.DoEvents()
+                                        Thread.Sleep(10)
+                                    Loop
                                 End Sub)
         loopThread.IsBackground = True
         loopThread.Start()
         installed.WaitOne()
     End Sub
 
+    ''' <summary>
+    ''' Installs the hook for the calling thread, with a control of that thread to raise pressed on.
+    ''' </summary>
     Private Sub install()
-        owner = SynchronizationContext.Current
+        owner = New Control()
+        ' Reading Handle creates the control's window on this thread.
+        Dim ownerWindow As IntPtr = owner.Handle
         proc = AddressOf hookProc
         hHook = SetWindowsHookEx(WH_KEYBOARD_LL, proc, Marshal.GetHINSTANCE(GetType(hook).Module), 0)
     End Sub
@@ -80,7 +88,6 @@ Public Class hook
         UnhookWindowsHookEx(hHook)
         hHook = IntPtr.Zero
         If loopThread IsNot Nothing Then
-            owner.Post(Sub(state) Application.ExitThread(), Nothing)
             loopThread.Join()
             loopThread = Nothing
         End If
@@ -114,13 +121,9 @@ Public Class hook
     End Function
 
     ''' <summary>
-    ''' Raised through the owner thread's context, so the hook itself returns at once.
+    ''' Raised on the owner's thread, so the hook itself returns at once.
     ''' </summary>
     Private Sub raisePressed(ByVal aKey As HotKey)
-        If owner Is Nothing Then
-            RaiseEvent pressed(aKey)
-        Else
-            owner.Post(Sub(state) RaiseEvent pressed(aKey), Nothing)
-        End If
+        owner.BeginInvoke(New MethodInvoker(Sub() RaiseEvent pressed(aKey)))
     End Sub
 End Class
