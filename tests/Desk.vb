@@ -48,10 +48,34 @@ Module Desk
         Dim f As New Form With {.Text = aTitle, .FormBorderStyle = FormBorderStyle.None, .StartPosition = FormStartPosition.Manual, .Bounds = aBounds}
         f.Show()
         waitFor(Function() f.Bounds = aBounds)
-        run("xdotool", "search --name ""^" & aTitle & "$"" windowfocus --sync")
-        settle()
+        giveFocus(f)
         Return f
     End Function
+
+    ''' <summary>
+    ''' Gives the shown form the X input focus, as a click on it would.
+    ''' </summary>
+    Public Sub giveFocus(ByVal form As Form)
+        run("xdotool", "search --name ""^" & form.Text & "$"" windowfocus --sync")
+        settle()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the form as a dialog, as the program does, and acts on it while it is open.
+    ''' </summary>
+    Public Sub asDialog(ByVal form As Form, ByVal act As Action)
+        Dim failure As Exception = Nothing
+        AddHandler form.Shown, Sub()
+                                   Try
+                                       act()
+                                   Catch ex As Exception
+                                       failure = ex
+                                       form.Close()
+                                   End Try
+                               End Sub
+        form.ShowDialog()
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
 
     ''' <summary>
     ''' EasyMon's form, loaded as My.Application loads it after the first-time wizard.

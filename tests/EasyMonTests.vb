@@ -135,4 +135,40 @@ Public Class EasyMonTests
             unload(form)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub doubleClickOnTheTopLeftBoxRunsTheWizardAgain()
+        Dim form As Global.EasyMon.EasyMon = loadedEasyMon()
+        Try
+            Dim wizard As FirstTimeWizard = Global.EasyMon.My.MyProject.Forms.FirstTimeWizard
+            Dim title As String = Nothing
+            AddHandler wizard.Shown, Sub()
+                                         title = wizard.Label1.Text
+                                         wizard.Close()
+                                     End Sub
+            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.fakeBoxToTestFirstTimeWiz, {EventArgs.Empty})
+            Assert.Equal("Welcome to EasyMon", title)
+            Assert.True(EasyMonSettings.Default.FirstTime)
+        Finally
+            unload(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub stopEndsEasyMon()
+        EasyMonSettings.Default.FirstTime = False
+        EasyMonSettings.Default.Save()
+        Dim form As Global.EasyMon.EasyMon = Nothing
+        Dim program As New Threading.Thread(Sub()
+                                                form = New Global.EasyMon.EasyMon With {.ShowInTaskbar = False}
+                                                AddHandler form.Shown, Sub() form.StopEasyMonToolStripMenuItem.PerformClick()
+                                                Application.Run(form)
+                                            End Sub)
+        program.Start()
+        Try
+            Assert.True(program.Join(10000))
+        Finally
+            unload(form)
+        End Try
+    End Sub
 End Class

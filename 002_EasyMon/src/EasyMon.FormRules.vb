@@ -1,0 +1,36 @@
+''' <summary>
+''' Two rules of WinForms that the EasyMon form relies on and that Mono does not keep.
+''' </summary>
+Partial Class EasyMon
+
+    Private loadedOnce As Boolean = False
+    Private closing As Boolean = False
+
+    ''' <summary>
+    ''' WinForms raises Load once, before the form is first shown. Mono raises it again each time
+    ''' the window is created anew, as showMe's change of ShowInTaskbar does, and Form1_Load would
+    ''' then start EasyMon again and hide the settings window as it opens.
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        If loadedOnce Then Exit Sub
+        loadedOnce = True
+        MyBase.OnLoad(e)
+    End Sub
+
+    ''' <summary>
+    ''' WinForms lets no close or Application.Exit start while one is under way. Mono does, and
+    ''' doshut, which closes and exits again from FormClosing, would call itself without end.
+    ''' </summary>
+    Protected Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)
+        If closing Then
+            e.Cancel = True
+            Exit Sub
+        End If
+        closing = True
+        Try
+            MyBase.OnFormClosing(e)
+        Finally
+            closing = False
+        End Try
+    End Sub
+End Class
