@@ -4,7 +4,7 @@
 Partial Class EasyMon
 
     Private loadedOnce As Boolean = False
-    Private closing As Boolean = False
+    Private closingUnderWay As Boolean = False
 
     ''' <summary>
     ''' WinForms raises Load once, before the form is first shown. Mono raises it again each time
@@ -22,15 +22,15 @@ Partial Class EasyMon
     ''' doshut, which closes and exits again from FormClosing, would call itself without end.
     ''' </summary>
     Protected Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)
-        If closing Then
+        If closingUnderWay Then
             e.Cancel = True
             Exit Sub
         End If
-        closing = True
+        closingUnderWay = True
         Try
             MyBase.OnFormClosing(e)
         Finally
-            closing = False
+            closingUnderWay = False
         End Try
     End Sub
 End Class
