@@ -340,6 +340,18 @@ static int32_t virtualKey(KeySym k)
     return 0;
 }
 
+/* Each call runs on a thread of its own that ends with it. Mono adopts a native thread that calls
+   into managed code and waits for it when the program ends, which a thread that watches the keys
+   for ever would never let happen. */
+typedef struct { HOOKPROC proc; int32_t message; KBDLLHOOKSTRUCT key; } Call;
+
+static void *callHook(void *arg)
+{
+    Call *c = arg;
+    c->proc(0, c->message, &c->key);
+    return NULL;
+}
+
 static void *watchKeys(void *arg)
 {
     Hook *h = arg;
@@ -360,10 +372,11 @@ static void *watchKeys(void *arg)
                 if (!vk || pass != (is ? (modifier ? 0 : 1) : (modifier ? 3 : 2))) continue;
                 {
                     struct timespec t;
-                    KBDLLHOOKSTRUCT k = { vk, kc - 8, is ? 0 : 0x80, 0, 0 };
+                    pthread_t caller;
+                    Call c = { h->proc, is ? WM_KEYDOWN : WM_KEYUP, { vk, kc - 8, is ? 0 : 0x80, 0, 0 } };
                     clock_gettime(CLOCK_MONOTONIC, &t);
-                    k.time = (int32_t)(t.tv_sec * 1000 + t.tv_nsec / 1000000);
-                    h->proc(0, is ? WM_KEYDOWN : WM_KEYUP, &k);
+                    c.key.time = (int32_t)(t.tv_sec * 1000 + t.tv_nsec / 1000000);
+                    if (!pthread_create(&caller, NULL, callHook, &c)) pthread_join(caller, NULL);
                 }
             }
         }
