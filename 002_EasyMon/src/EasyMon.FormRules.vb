@@ -1,5 +1,5 @@
 ''' <summary>
-''' Two rules of WinForms that the EasyMon form relies on and that Mono does not keep.
+''' Three rules of WinForms that the EasyMon form relies on and that Mono does not keep.
 ''' </summary>
 Partial Class EasyMon
 
@@ -32,5 +32,13 @@ Partial Class EasyMon
         Finally
             closingUnderWay = False
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' WinForms disposes the tray icon with the form's components. Mono's NotifyIcon does not join
+    ''' the container that it is given, and its finalizer then waits on a display that is gone.
+    ''' </summary>
+    Private Sub disposeTray() Handles Me.Disposed
+        Tray.Dispose()
     End Sub
 End Class
