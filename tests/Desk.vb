@@ -9,7 +9,6 @@ Imports System.Threading
 Module Desk
     Public ReadOnly middleMonitor As New Rectangle(1024, 0, 1280, 1024)
     Public ReadOnly rightMonitor As New Rectangle(2304, 0, 1024, 768)
-    Public ReadOnly leftMonitor As New Rectangle(0, 0, 1024, 768)
 
     Public Function waitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Double = 5) As Boolean
         Dim deadline As Date = Now.AddSeconds(seconds)
