@@ -153,7 +153,8 @@ static void showAs(Display *d, Window w, int state, RECT normal)
         } else {
             placeWindow(d, w, normal.left, normal.top, normal.right - normal.left, normal.bottom - normal.top);
         }
-        if (minimizedWindow(d) == 0 || minimizedWindow(d) == w) XDeleteProperty(d, root, minimizedAtom);
+        Window minimized = minimizedWindow(d);
+        if (!minimized || minimized == w) XDeleteProperty(d, root, minimizedAtom);
         XMapRaised(d, w);
         XSync(d, False);
         XSetInputFocus(d, w, RevertToParent, CurrentTime);
