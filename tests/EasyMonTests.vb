@@ -23,6 +23,7 @@ Public Class EasyMonTests
         Try
             Assert.Equal(Application.ProductVersion, EasyMonSettings.Default.version)
             Assert.Equal("", form.Text)
+            Assert.NotEqual(0, run("xdotool", "search --onlyvisible --name ""^Change Settings$"""))
             Assert.True(form.Tray.Visible)
             Assert.Equal({"Online Help", "", "Manage Settings", "Stop EasyMon"}, form.TrayMenu.Items.Cast(Of ToolStripItem).Select(Function(i) i.Text))
             Using f As Form = focusedWindow(New Rectangle(1124, 100, 300, 200))

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Three rules of WinForms that the EasyMon form relies on and that Mono does not keep.
+''' Four rules of WinForms that the EasyMon form relies on and that Mono does not keep.
 ''' </summary>
 Partial Class EasyMon
 
@@ -15,6 +15,16 @@ Partial Class EasyMon
         If loadedOnce Then Exit Sub
         loadedOnce = True
         MyBase.OnLoad(e)
+    End Sub
+
+    ''' <summary>
+    ''' WinForms shows a form that Load minimized and hid, as hideMe does, as a minimized window,
+    ''' off the monitors. Mono, with no window manager to minimize it, shows it open once Load ends,
+    ''' so it is hidden again. ShowInTaskbar is the shown flag, as in dopopup.
+    ''' </summary>
+    Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+        MyBase.SetVisibleCore(value)
+        If value AndAlso Not ShowInTaskbar Then MyBase.SetVisibleCore(False)
     End Sub
 
     ''' <summary>
