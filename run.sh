@@ -14,7 +14,9 @@ install() {
         apt-get update -q
         DEBIAN_FRONTEND=noninteractive apt-get install -y -q $need
     fi
-    gcc -shared -fPIC -O2 -o stubs/user32/libuser32.so stubs/user32/user32.c -lX11 -lXinerama -lpthread
+    # nodelete: Mono unloads the library as it ends, and a hook's thread, which Windows would end
+    # with the program, would run on in code that is gone.
+    gcc -shared -fPIC -O2 -Wl,-z,nodelete -o stubs/user32/libuser32.so stubs/user32/user32.c -lX11 -lXinerama -lpthread
 }
 
 # Xorg's dummy driver with three monitors side by side (stubs/xorg-monitors.conf).

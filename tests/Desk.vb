@@ -41,6 +41,14 @@ Module Desk
     End Sub
 
     ''' <summary>
+    ''' Clicks, as the user does, on the shown window of that name, e.g. a button.
+    ''' </summary>
+    Public Sub clickOn(ByVal name As String, Optional ByVal clicks As Integer = 1)
+        run("xdotool", "search --sync --onlyvisible --name ""^" & name & "$"" mousemove --window %1 8 8 click --repeat " & clicks & " --delay 80 1")
+        settle()
+    End Sub
+
+    ''' <summary>
     ''' A window of the test's own, shown at aBounds and holding the X focus.
     ''' </summary>
     Public Function focusedWindow(ByVal aBounds As Rectangle, Optional ByVal aTitle As String = "Test window") As Form

@@ -2,17 +2,33 @@ Imports EasyMonSettings = EasyMon.My.MySettings
 
 Public Class EasyMonTests
     <Fact>
-    Public Sub startShowsTheWizardToANewUser()
+    Public Sub aNewUsersStartShowsTheWizardThenLivesInTheTrayUntilStopEndsEasyMonCleanly()
         Dim home As String = IO.Path.Combine(IO.Path.GetTempPath(), "easymon-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(home)
-        Dim info As New ProcessStartInfo("mono", """" & GetType(Global.EasyMon.EasyMon).Assembly.Location & """") With {.UseShellExecute = False}
+        Dim info As New ProcessStartInfo("mono", """" & GetType(Global.EasyMon.EasyMon).Assembly.Location & """") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         info.EnvironmentVariables("HOME") = home
-        Using easyMonProcess As Process = Process.Start(info)
-            Try
-                Assert.Equal(0, run("xdotool", "search --sync --name ""^Welcome to EasyMon$"""))
-            Finally
-                easyMonProcess.Kill()
-            End Try
+        Using tray As Process = Process.Start("trayer", "--edge top --align right --widthtype request --height 24")
+            run("xdotool", "search --sync --name ""^panel$""")
+            Using easyMonProcess As Process = Process.Start(info)
+                Try
+                    Assert.Equal(0, run("xdotool", "search --sync --name ""^Welcome to EasyMon$"""))
+                    For Each button As String In {"Start", "Next", "Next", "Learn how to use EasyMon!", "Finish"}
+                        clickOn(button)
+                    Next
+                    Assert.NotEqual(0, run("xdotool", "search --onlyvisible --name ""^Change Settings$"""))
+                    clickOn("panel", 2)
+                    For Each button As String In {"Change Settings", "Change", "Cancel", "Hide"}
+                        clickOn(button)
+                    Next
+                    run("xdotool", "search --name ""^panel$"" mousemove --window %1 12 12 click 3 sleep 0.5 mousemove_relative -- -100 64 click 1")
+                    Assert.True(easyMonProcess.WaitForExit(20000))
+                    Assert.Equal(0, easyMonProcess.ExitCode)
+                    Assert.DoesNotContain("Exception", easyMonProcess.StandardOutput.ReadToEnd() & easyMonProcess.StandardError.ReadToEnd())
+                Finally
+                    If Not easyMonProcess.HasExited Then easyMonProcess.Kill()
+                    tray.Kill()
+                End Try
+            End Using
         End Using
     End Sub
 
@@ -150,24 +166,6 @@ Public Class EasyMonTests
             GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.fakeBoxToTestFirstTimeWiz, {EventArgs.Empty})
             Assert.Equal("Welcome to EasyMon", title)
             Assert.True(EasyMonSettings.Default.FirstTime)
-        Finally
-            unload(form)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub stopEndsEasyMon()
-        EasyMonSettings.Default.FirstTime = False
-        EasyMonSettings.Default.Save()
-        Dim form As Global.EasyMon.EasyMon = Nothing
-        Dim program As New Threading.Thread(Sub()
-                                                form = New Global.EasyMon.EasyMon With {.ShowInTaskbar = False}
-                                                AddHandler form.Shown, Sub() form.StopEasyMonToolStripMenuItem.PerformClick()
-                                                Application.Run(form)
-                                            End Sub)
-        program.Start()
-        Try
-            Assert.True(program.Join(10000))
         Finally
             unload(form)
         End Try

@@ -19,5 +19,15 @@ Namespace My
             ' Load recreates the window while it is still being shown, and that never returns.
             Me.MainForm.ShowInTaskbar = False
         End Sub
+
+        ' Mono finalizes the forms left undisposed after its X connection is gone, and hangs or fails
+        ' there: the dialogs shown with ShowDialog, which keep their owner, and the main form, which
+        ' Mono's Application.Exit misses once showMe has created its window anew, with the tray icon.
+        Protected Overrides Sub OnShutdown()
+            My.Forms.ChangeHotKey = Nothing
+            My.Forms.FirstTimeWizard = Nothing
+            My.Forms.EasyMon = Nothing
+            MyBase.OnShutdown()
+        End Sub
     End Class
 End Namespace
