@@ -147,6 +147,10 @@ Public Class EasyMonTests
                 Assert.True(waitFor(Function() glass.lMessage.Text.EndsWith(" Right from L:1124 to L:2404")))
                 Assert.StartsWith("EasyMon :: Overlay title hwnd:", glass.Label1.Text)
             End Using
+            Using boxes As New MessageBoxes, f As Form = focusedWindow(New Rectangle(1124, 100, 300, 200), "Overlay title " & New String("x"c, 600))
+                typeKeys("super+Right")
+                Assert.True(waitFor(Function() glass.Label1.Text.StartsWith("EasyMon :: " & f.Text & " hwnd:")))
+            End Using
         Finally
             EasyMonSettings.Default.showGlass = False
             unload(form)

@@ -182,9 +182,8 @@ Module Mover
         Dim aLeft As Integer
 
         Dim intLength As Integer = GetWindowTextLength(hWnd)
-        ' Capacity is the title length with a maximum of 512; a longer title makes this
-        ' constructor throw.
-        Dim sb As New StringBuilder(intLength, 512)
+        ' Capacity is the title length and its terminating null, which GetWindowText counts.
+        Dim sb As New StringBuilder(intLength + 1)
 
         aLeft = GetWindowText(hWnd, sb, intLength + 1)
 
