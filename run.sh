@@ -46,12 +46,12 @@ test)
     ;;
 start)
     install
-    dotnet build 002_EasyMon/src/EasyMon.vbproj -c Release -nologo -v q
+    dotnet build EasyMon/EasyMon.vbproj -c Release -nologo -v q
     [ -n "${DISPLAY:-}" ] || monitors
     echo "DISPLAY=$DISPLAY"
     trayer --edge top --align right --widthtype request --height 24 >/dev/null 2>&1 &
     tray=$!
-    mono 002_EasyMon/src/bin/Release/net48/EasyMon.exe || true
+    mono EasyMon/bin/Release/net48/EasyMon.exe || true
     kill $tray 2>/dev/null || true
     ;;
 *)
