@@ -93,45 +93,42 @@ Module Mover
     ''' </summary>
     Public Sub normalize(ByVal ahWnd As Long)
 
-        Dim AppMem As WINDOWPLACEMENT
-        Dim aLeft As Integer
+        Dim placement As WINDOWPLACEMENT
 
-        With AppMem
+        With placement
             ' GetWindowPlacement needs Length set to the structure size before the call.
-            .Length = Marshal.SizeOf(AppMem)
-            aLeft = GetWindowPlacement(ahWnd, AppMem)
+            .Length = Marshal.SizeOf(placement)
+            GetWindowPlacement(ahWnd, placement)
             .showCmd = SW_SHOWNORMAL
-            SetWindowPlacement(ahWnd, AppMem)
+            SetWindowPlacement(ahWnd, placement)
         End With
 
     End Sub
     Public Sub maximize(ByVal ahWnd As Long)
-        Dim AppMem As WINDOWPLACEMENT
-        Dim aLeft As Integer
+        Dim placement As WINDOWPLACEMENT
 
-        With AppMem
-            .Length = Marshal.SizeOf(AppMem)
+        With placement
+            .Length = Marshal.SizeOf(placement)
 
-            aLeft = GetWindowPlacement(ahWnd, AppMem)
+            GetWindowPlacement(ahWnd, placement)
 
             .showCmd = SW_SHOWMAXIMIZED
 
-            SetWindowPlacement(ahWnd, AppMem)
+            SetWindowPlacement(ahWnd, placement)
         End With
 
     End Sub
     Public Sub minimize(ByVal ahWnd As Long)
-        Dim AppMem As WINDOWPLACEMENT
-        Dim aLeft As Integer
+        Dim placement As WINDOWPLACEMENT
 
-        With AppMem
-            .Length = Marshal.SizeOf(AppMem)
+        With placement
+            .Length = Marshal.SizeOf(placement)
 
-            aLeft = GetWindowPlacement(ahWnd, AppMem)
+            GetWindowPlacement(ahWnd, placement)
 
             .showCmd = SW_SHOWMINIMIZED
 
-            SetWindowPlacement(ahWnd, AppMem)
+            SetWindowPlacement(ahWnd, placement)
         End With
 
     End Sub
@@ -140,15 +137,15 @@ Module Mover
     ''' are left alone.
     ''' </summary>
     Public Sub moveDown()
-        Dim AppMem As WINDOWPLACEMENT
+        Dim placement As WINDOWPLACEMENT
         Dim hWnd As Long = GetForegroundWindow()
-        Dim aLeft As Integer
+        Dim placementRead As Integer
 
-        With AppMem
-            .Length = Marshal.SizeOf(AppMem)
-            aLeft = GetWindowPlacement(hWnd, AppMem)
+        With placement
+            .Length = Marshal.SizeOf(placement)
+            placementRead = GetWindowPlacement(hWnd, placement)
             ' GetWindowPlacement returns zero on failure, and then nothing changes.
-            If aLeft > 0 Then
+            If placementRead > 0 Then
                 If .showCmd = SW_SHOWMAXIMIZED Then
                     normalize(hWnd)
                 ElseIf .showCmd = SW_SHOWNORMAL Then
@@ -161,14 +158,14 @@ Module Mover
     ''' Steps one state up: minimized becomes normal, normal becomes maximized.
     ''' </summary>
     Public Sub moveUp()
-        Dim AppMem As WINDOWPLACEMENT
+        Dim placement As WINDOWPLACEMENT
         Dim hWnd As Long = GetForegroundWindow()
-        Dim aLeft As Integer
+        Dim placementRead As Integer
 
-        With AppMem
-            .Length = Marshal.SizeOf(AppMem)
-            aLeft = GetWindowPlacement(hWnd, AppMem)
-            If aLeft > 0 Then
+        With placement
+            .Length = Marshal.SizeOf(placement)
+            placementRead = GetWindowPlacement(hWnd, placement)
+            If placementRead > 0 Then
                 If .showCmd = SW_SHOWNORMAL Then
                     maximize(hWnd)
                 ElseIf .showCmd = SW_SHOWMINIMIZED Then
@@ -179,13 +176,11 @@ Module Mover
     End Sub
     Public Function getWindowTitle() As String
         Dim hWnd As Long = GetForegroundWindow()
-        Dim aLeft As Integer
-
         Dim intLength As Integer = GetWindowTextLength(hWnd)
         ' Capacity is the title length and its terminating null, which GetWindowText counts.
         Dim sb As New StringBuilder(intLength + 1)
 
-        aLeft = GetWindowText(hWnd, sb, intLength + 1)
+        GetWindowText(hWnd, sb, intLength + 1)
 
         Return sb.ToString()
     End Function
@@ -209,33 +204,33 @@ Module Mover
             Dim aScreen As System.Windows.Forms.Screen
             ' Set first so the Catch block can still show the window if a later step fails after
             ' hiding it.
-            res.hWnd = CLng(GetForegroundWindow())
+            res.hWnd = GetForegroundWindow()
             aScreen = System.Windows.Forms.Screen.FromHandle(res.hWnd)
 
-            Dim r3 As RECT
+            Dim windowRect As RECT
 
-            GetWindowRect(res.hWnd, r3)
-            Dim AppMem As WINDOWPLACEMENT
-            AppMem.Length = Marshal.SizeOf(AppMem)
-            Dim aLeft As Integer = GetWindowPlacement(res.hWnd, AppMem)
-            Dim normLeft As Integer = AppMem.rcNormalPosition.Left
-            Dim normRight As Integer = AppMem.rcNormalPosition.Right
+            GetWindowRect(res.hWnd, windowRect)
+            Dim placement As WINDOWPLACEMENT
+            placement.Length = Marshal.SizeOf(placement)
+            Dim placementRead As Integer = GetWindowPlacement(res.hWnd, placement)
+            Dim normLeft As Integer = placement.rcNormalPosition.Left
+            Dim normRight As Integer = placement.rcNormalPosition.Right
             Dim normWidth As Integer = normRight - normLeft
 
             ' "/" divides as Double and the Integer assignment rounds, so a width of 1001 gives
             ' 500.5, stored as 500.
-            Dim nbody As Integer = ((AppMem.rcNormalPosition.Right - AppMem.rcNormalPosition.Left) / 2)
-            Dim nbodyX As Integer = AppMem.rcNormalPosition.Left + nbody
+            Dim nbody As Integer = ((placement.rcNormalPosition.Right - placement.rcNormalPosition.Left) / 2)
+            Dim nbodyX As Integer = placement.rcNormalPosition.Left + nbody
 
             ' Midpoint of the rectangle the window actually covers, which for a maximized window
             ' need not match the stored normal rectangle.
-            Dim mbody As Integer = ((r3.Right - r3.Left) / 2)
-            Dim mbodyX As Integer = r3.Left + mbody
+            Dim mbody As Integer = ((windowRect.Right - windowRect.Left) / 2)
+            Dim mbodyX As Integer = windowRect.Left + mbody
 
-            Dim f = ""
+            Dim screenInfo = ""
 
-            If aLeft > 0 Then
-                If AppMem.showCmd = SW_SHOWMAXIMIZED Then
+            If placementRead > 0 Then
+                If placement.showCmd = SW_SHOWMAXIMIZED Then
                     ' normLeft is passed so xN becomes the new left edge of the restore rectangle.
                     Dim sp As ScreenPos = Monitor.goRight(mbodyX, normLeft)
                     ' An unchanged xN is taken to mean there is no screen to the right.
@@ -245,10 +240,9 @@ Module Mover
 
                     ' Hidden while it is resized and placed again, then shown below.
                     ShowWindow(res.hWnd, WindowShowStyle.Hide)
-                    Dim osEnv As System.OperatingSystem = Environment.OSVersion
                     ' Major version 6 and up get the full working area; older versions lose one
                     ' pixel of height when the working area is shorter than the screen.
-                    If osEnv.Version.Major >= 6 Then
+                    If Environment.OSVersion.Version.Major >= 6 Then
                         ' The top edge is sp.yM, which goRight leaves at 0.
                         MoveWindow(res.hWnd, sp.xM, sp.yM, sp.screen.WorkingArea.Width, sp.screen.WorkingArea.Height, False)
                     Else
@@ -259,34 +253,33 @@ Module Mover
                         MoveWindow(res.hWnd, sp.xM, sp.yM, sp.screen.WorkingArea.Width, h, False)
                     End If
 
-                    f = "{" & sp.screen.DeviceName & "} [" & sp.screen.WorkingArea.Width & ":" & sp.screen.WorkingArea.Height & "]"
+                    screenInfo = "{" & sp.screen.DeviceName & "} [" & sp.screen.WorkingArea.Width & ":" & sp.screen.WorkingArea.Height & "]"
                     ' Updates the stored maximized and restore positions so a later restore lands
                     ' on the new screen; Top and Bottom are kept and the width stays normWidth.
-                    AppMem.ptMaxPosition.x = sp.xM
-                    AppMem.ptMaxPosition.y = sp.yM
-                    AppMem.rcNormalPosition.Left = sp.xN
-                    AppMem.rcNormalPosition.Top = AppMem.rcNormalPosition.Top
-                    AppMem.rcNormalPosition.Right = sp.xN + normWidth
-                    AppMem.showCmd = SW_SHOWMAXIMIZED
+                    placement.ptMaxPosition.x = sp.xM
+                    placement.ptMaxPosition.y = sp.yM
+                    placement.rcNormalPosition.Left = sp.xN
+                    placement.rcNormalPosition.Right = sp.xN + normWidth
+                    placement.showCmd = SW_SHOWMAXIMIZED
 
-                    SetWindowPlacement(res.hWnd, AppMem)
+                    SetWindowPlacement(res.hWnd, placement)
                     ShowWindow(res.hWnd, WindowShowStyle.Show)
-                    Return res.withMessage("Max R from L:" & normLeft & " to L:" & sp.xN & " " & f)
-                ElseIf AppMem.showCmd = SW_SHOWNORMAL Then
+                    Return res.withMessage("Max R from L:" & normLeft & " to L:" & sp.xN & " " & screenInfo)
+                ElseIf placement.showCmd = SW_SHOWNORMAL Then
                     Dim sp As ScreenPos = Monitor.goRight(nbodyX, normLeft)
-                    If sp.xN = AppMem.rcNormalPosition.Left Then
+                    If sp.xN = placement.rcNormalPosition.Left Then
                         Return res.withMessage("Already at most right screen")
                     End If
 
 
                     ' SWP_NOSIZE makes the zero width and height ignored; without SWP_NOZORDER the
                     ' zero handle is HWND_TOP, so the window also comes to the front.
-                    SetWindowPos(res.hWnd, System.IntPtr.Zero, sp.xN, AppMem.rcNormalPosition.Top, 0, 0, SWP_NOSIZE)
+                    SetWindowPos(res.hWnd, System.IntPtr.Zero, sp.xN, placement.rcNormalPosition.Top, 0, 0, SWP_NOSIZE)
                     Return res.withMessage("Right from L:" & normLeft & " to L:" & sp.xN)
                 Else
                     ' Minimized and other states are not moved; ToString on the structure gives
                     ' its type name, not its fields.
-                    Return res.withMessage("Not moved: " & AppMem.ToString())
+                    Return res.withMessage("Not moved: " & placement.ToString())
                 End If
             Else
                 ' After the message box, the result returned at the end carries no message.
@@ -313,30 +306,29 @@ Module Mover
     Public Function moveLeft() As Result
         Dim res As New Result
         Try
-            Dim r3 As RECT
-            res.hWnd = CLng(GetForegroundWindow())
+            Dim windowRect As RECT
+            res.hWnd = GetForegroundWindow()
 
-            GetWindowRect(res.hWnd, r3)
-            Dim AppMem As WINDOWPLACEMENT
-            AppMem.Length = Marshal.SizeOf(AppMem)
-            Dim aLeft As Integer = GetWindowPlacement(res.hWnd, AppMem)
-            Dim normLeft As Integer = AppMem.rcNormalPosition.Left
-            Dim normRight As Integer = AppMem.rcNormalPosition.Right
+            GetWindowRect(res.hWnd, windowRect)
+            Dim placement As WINDOWPLACEMENT
+            placement.Length = Marshal.SizeOf(placement)
+            Dim placementRead As Integer = GetWindowPlacement(res.hWnd, placement)
+            Dim normLeft As Integer = placement.rcNormalPosition.Left
+            Dim normRight As Integer = placement.rcNormalPosition.Right
             Dim normWidth As Integer = normRight - normLeft
             Dim nbody As Integer = ((normRight - normLeft) / 2)
             Dim nbodyX As Integer = normLeft + nbody
-            Dim mbody As Integer = ((r3.Right - r3.Left) / 2)
-            Dim mbodyX As Integer = r3.Left + mbody
+            Dim mbody As Integer = ((windowRect.Right - windowRect.Left) / 2)
+            Dim mbodyX As Integer = windowRect.Left + mbody
 
-            If aLeft > 0 Then
-                If AppMem.showCmd = SW_SHOWMAXIMIZED Then
+            If placementRead > 0 Then
+                If placement.showCmd = SW_SHOWMAXIMIZED Then
                     Dim sp As ScreenPos = Monitor.goLeft(mbodyX, normLeft)
                     If (sp.xN = normLeft) Then
                         Return res.withMessage("Alreay at most left screen")
                     End If
                     ShowWindow(res.hWnd, WindowShowStyle.Hide)
-                    Dim osEnv As System.OperatingSystem = Environment.OSVersion
-                    If osEnv.Version.Major >= 6 Then
+                    If Environment.OSVersion.Version.Major >= 6 Then
                         MoveWindow(res.hWnd, sp.xM, sp.yM, sp.screen.WorkingArea.Width, sp.screen.WorkingArea.Height, True)
                     Else
                         Dim h As Integer = sp.screen.WorkingArea.Height
@@ -347,26 +339,25 @@ Module Mover
                     End If
 
 
-                    AppMem.ptMaxPosition.x = sp.xM
-                    AppMem.ptMaxPosition.y = sp.yM
-                    AppMem.rcNormalPosition.Left = sp.xN
-                    AppMem.rcNormalPosition.Top = AppMem.rcNormalPosition.Top
-                    AppMem.rcNormalPosition.Right = sp.xN + normWidth
-                    AppMem.showCmd = SW_SHOWMAXIMIZED
+                    placement.ptMaxPosition.x = sp.xM
+                    placement.ptMaxPosition.y = sp.yM
+                    placement.rcNormalPosition.Left = sp.xN
+                    placement.rcNormalPosition.Right = sp.xN + normWidth
+                    placement.showCmd = SW_SHOWMAXIMIZED
 
-                    SetWindowPlacement(res.hWnd, AppMem)
+                    SetWindowPlacement(res.hWnd, placement)
                     ShowWindow(res.hWnd, WindowShowStyle.Show)
                     Return res.withMessage("Max Left from L:" & normLeft & " to L:" & sp.xN)
-                ElseIf AppMem.showCmd = SW_SHOWNORMAL Then
+                ElseIf placement.showCmd = SW_SHOWNORMAL Then
                     Dim sp As ScreenPos = Monitor.goLeft(nbodyX, normLeft)
-                    If (sp.xN = AppMem.rcNormalPosition.Left) Then
+                    If (sp.xN = placement.rcNormalPosition.Left) Then
                         Return res.withMessage("Alreay at most left screen")
                     End If
 
-                    SetWindowPos(res.hWnd, 0, sp.xN, AppMem.rcNormalPosition.Top, 0, 0, SWP_NOSIZE)
+                    SetWindowPos(res.hWnd, 0, sp.xN, placement.rcNormalPosition.Top, 0, 0, SWP_NOSIZE)
                     Return res.withMessage("Left from L:" & normLeft & " to L:" & sp.xN)
                 Else
-                    Return res.withMessage("Not moved: " & AppMem.ToString())
+                    Return res.withMessage("Not moved: " & placement.ToString())
                 End If
             Else
                 MsgBox("The current window location could not be determined!")
