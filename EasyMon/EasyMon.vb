@@ -24,14 +24,13 @@ Public Class EasyMon
 
 
     ''' <summary>
-    ''' Parameters come in Win, Ctrl, Shift, Alt order, but HotKey takes Ctrl, Shift, Alt, Win. 37
-    ''' to 40 are the Windows virtual-key codes for Left, Up, Right and Down.
+    ''' Parameters come in Win, Ctrl, Shift, Alt order, but HotKey takes Ctrl, Shift, Alt, Win.
     ''' </summary>
     Sub initKeys(ByVal aWin As Boolean, ByVal aCtrl As Boolean, ByVal aShift As Boolean, ByVal aAlt As Boolean)
-        gKeyLeft = New Keyboard.HotKey(True, aCtrl, aShift, aAlt, aWin, 37, True)
-        gKeyRight = New Keyboard.HotKey(True, aCtrl, aShift, aAlt, aWin, 39, True)
-        gKeyUp = New Keyboard.HotKey(True, aCtrl, aShift, aAlt, aWin, 38, True)
-        gKeyDown = New Keyboard.HotKey(True, aCtrl, aShift, aAlt, aWin, 40, True)
+        gKeyLeft = New Keyboard.HotKey(True, aCtrl, aShift, aAlt, aWin, Keys.Left, True)
+        gKeyRight = New Keyboard.HotKey(True, aCtrl, aShift, aAlt, aWin, Keys.Right, True)
+        gKeyUp = New Keyboard.HotKey(True, aCtrl, aShift, aAlt, aWin, Keys.Up, True)
+        gKeyDown = New Keyboard.HotKey(True, aCtrl, aShift, aAlt, aWin, Keys.Down, True)
         '--
         kbHook.shut()
         ' Shut, reset and start run in this order so initKeys can run again after the hot key

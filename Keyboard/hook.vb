@@ -97,13 +97,13 @@ Public Class hook
         If nCode >= 0 Then
             Dim down As Boolean = (wParam.ToInt32() = WM_KEYDOWN OrElse wParam.ToInt32() = WM_SYSKEYDOWN)
             Select Case lParam.vkCode
-                Case 17, 162, 163
+                Case Keys.ControlKey, Keys.LControlKey, Keys.RControlKey
                     ctrlDown = down
-                Case 16, 160, 161
+                Case Keys.ShiftKey, Keys.LShiftKey, Keys.RShiftKey
                     shiftDown = down
-                Case 18, 164, 165
+                Case Keys.Menu, Keys.LMenu, Keys.RMenu
                     altDown = down
-                Case 91, 92
+                Case Keys.LWin, Keys.RWin
                     winDown = down
                 Case Else
                     If down Then

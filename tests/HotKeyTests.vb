@@ -2,8 +2,8 @@ Public Class HotKeyTests
     <Fact>
     Public Sub hookRaisesPressedForItsExactCombinationOnly()
         Dim kbHook As New Keyboard.hook
-        Dim ctrlShiftRight As New Keyboard.HotKey(True, True, True, False, False, 39, True)
-        Dim disabled As New Keyboard.HotKey(False, False, False, False, False, 37, True)
+        Dim ctrlShiftRight As New Keyboard.HotKey(True, True, True, False, False, Keys.Right, True)
+        Dim disabled As New Keyboard.HotKey(False, False, False, False, False, Keys.Left, True)
         Dim got As New List(Of Keyboard.HotKey)
         AddHandler kbHook.pressed, Sub(aKey) got.Add(aKey)
         kbHook.shut()
@@ -27,7 +27,7 @@ Public Class HotKeyTests
         Dim kbHook As New Keyboard.hook With {.threaded = True}
         Dim pressedOn As Threading.Thread = Nothing
         AddHandler kbHook.pressed, Sub(aKey) pressedOn = Threading.Thread.CurrentThread
-        kbHook.addKeyComb(New Keyboard.HotKey(True, False, False, True, False, 40, False))
+        kbHook.addKeyComb(New Keyboard.HotKey(True, False, False, True, False, Keys.Down, False))
         kbHook.start()
         Try
             typeKeys("alt+Down")
