@@ -8,7 +8,7 @@ Partial Class EasyMon
 
     ''' <summary>
     ''' WinForms raises Load once, before the form is first shown. Mono raises it again each time
-    ''' the window is created anew, as showMe's change of ShowInTaskbar does, and Form1_Load would
+    ''' the window is created anew, as showMe's change of ShowInTaskbar does, and EasyMon_Load would
     ''' then start EasyMon again and hide the settings window as it opens.
     ''' </summary>
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)

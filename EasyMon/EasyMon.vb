@@ -70,7 +70,7 @@ Public Class EasyMon
     End Sub
 
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub EasyMon_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.StartPosition = FormStartPosition.CenterScreen
         Me.Text = "EasyMon " & Application.ProductVersion.Replace("0.0", "0").TrimEnd(New Char() {"0"}).TrimEnd(New Char() {"."})
         Tray.Text = Me.Text
@@ -220,7 +220,7 @@ Public Class EasyMon
         showMe()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btHide.Click
+    Private Sub btHide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btHide.Click
         ' Startup changes are written only here, after settingsChanged has flagged them. Hiding
         ' through the close box does not save them.
         If needsCFUSaving Then
@@ -345,7 +345,7 @@ Public Class EasyMon
         goSupport()
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
        
         If ChangeHotKey.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
             ' Valid only because the dialog has already written the keys to My.Settings. lHotKeys

@@ -48,9 +48,7 @@ Public Class FirstTimeWizard
     ''' Keeps the extension, e.g. "C:\Tools\EasyMon.exe" gives "EasyMon.exe".
     ''' </summary>
     Private Function getAppName(ByVal aAppPath As String) As String
-        Dim lFI As FileInfo = New System.IO.FileInfo(aAppPath)
-        Dim lName As String = lFI.Name
-        Return lName
+        Return New FileInfo(aAppPath).Name
     End Function
 
     Private Function runAtStartup(ByVal aAppPathAndExe As String, ByVal doRun As Boolean, ByVal aAllUsers As Boolean, ByVal aDebug As Boolean) As Boolean
